@@ -41,6 +41,7 @@ Partial Class Form1
         Me.Txt_GateWay = New System.Windows.Forms.TextBox()
         Me.Lb_msg = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.Button3 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -200,11 +201,21 @@ Partial Class Form1
         'Timer1
         '
         '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(406, 84)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(112, 28)
+        Me.Button3.TabIndex = 22
+        Me.Button3.Text = "Search GateWay"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(589, 197)
+        Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Lb_msg)
         Me.Controls.Add(Me.Cmb_Interfacename)
         Me.Controls.Add(Me.Label9)
@@ -246,6 +257,7 @@ Partial Class Form1
     Friend WithEvents Cmb_Interfacename As System.Windows.Forms.ComboBox
     Friend WithEvents Lb_msg As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Button3 As System.Windows.Forms.Button
 
 
 End Class

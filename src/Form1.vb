@@ -234,7 +234,7 @@ Public Class Form1
     ''' <summary>
     ''' Runs the same search as Timer1_Tick and also shows the gateway that answered.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim GateWayList As String() = Txt_GateWay.Text.Split(vbCrLf)
 
         For Each Gw As String In GateWayList

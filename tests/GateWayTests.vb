@@ -56,4 +56,16 @@ Public Class GateWayTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SearchGateWayKeepsAndShowsTheGateWayThatAnswers()
+        Using f As Form1 = OpenOnV0()
+            f.Txt_GateWay.Text = "none" & vbCrLf & "192.0.2.1"
+            f.Txt_DefaultGateWay.Text = "192.0.2.9"
+            f.Txt_PingCheckID.Text = "127.0.0.1"
+            Assert.Equal({"192.0.2.1"}, Click(f.Button3))
+            Assert.Equal({NetshSetOnV0("192.0.2.1")}, NetshCalls())
+            Assert.Equal("192.0.2.1", f.Txt_DefaultGateWay.Text)
+        End Using
+    End Sub
+
 End Class
