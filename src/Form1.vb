@@ -196,9 +196,9 @@ Public Class Form1
     ''' last matching entry stays applied. Each try blocks the UI thread for about 11 seconds.
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        ' Each piece is trimmed and tested against the pattern, so blank lines and leftover
-        ' line-break characters from the split are skipped.
-        Dim GateWayList As String() = Txt_GateWay.Text.Split(vbCrLf)
+        ' The list is split at CR and at LF, so lines typed where a line ends in LF alone are split
+        ' too. Each piece is trimmed and tested against the pattern, so blank pieces are skipped.
+        Dim GateWayList As String() = Txt_GateWay.Text.Split(vbCrLf.ToCharArray())
 
         For Each Gw As String In GateWayList
             Gw = Gw.Trim
@@ -235,7 +235,7 @@ Public Class Form1
     ''' Runs the same search as Timer1_Tick and also shows the gateway that answered.
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim GateWayList As String() = Txt_GateWay.Text.Split(vbCrLf)
+        Dim GateWayList As String() = Txt_GateWay.Text.Split(vbCrLf.ToCharArray())
 
         For Each Gw As String In GateWayList
             Gw = Gw.Trim

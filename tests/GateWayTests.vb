@@ -59,7 +59,7 @@ Public Class GateWayTests
     <Fact>
     Public Sub SearchGateWayKeepsAndShowsTheGateWayThatAnswers()
         Using f As Form1 = OpenOnV0()
-            f.Txt_GateWay.Text = "none" & vbCrLf & "192.0.2.1"
+            f.Txt_GateWay.Text = "none" & vbLf & "192.0.2.1"
             f.Txt_DefaultGateWay.Text = "192.0.2.9"
             f.Txt_PingCheckID.Text = "127.0.0.1"
             Assert.Equal({"192.0.2.1"}, Click(f.Button3))
