@@ -64,6 +64,7 @@ Public Class Form1
         ' thread waits for it to exit.
         Dim results As String = proc.StandardOutput.ReadToEnd()
         proc.WaitForExit()
+        proc.Dispose()
 
         ' The ping runs only after this 10 second pause, which is the wait Lb_msg tells the user
         ' about. The UI thread is blocked meanwhile.
@@ -175,9 +176,9 @@ Public Class Form1
             Button1.Text = "Interval Check Stop"
             ' Manual change is hidden while the interval check runs and shown again when it stops.
             Button2.Visible = False
-            ' Empty or non-numeric input falls back to 3 minutes, and that value is written back
-            ' to the box.
-            If Txt_IntervalTime.Text = "" Or Not IsNumeric(Txt_IntervalTime.Text) Then
+            ' Empty or non-numeric input, or one that rounds below one minute, falls back to 3 minutes,
+            ' and that value is written back to the box.
+            If Txt_IntervalTime.Text = "" Or Not IsNumeric(Txt_IntervalTime.Text) OrElse CType(Txt_IntervalTime.Text, Long) < 1 Then
                 Txt_IntervalTime.Text = "3"
             End If
             ' Minutes are converted to milliseconds: 3 gives 3 × 60 × 1000 = 180000.
@@ -217,6 +218,7 @@ Public Class Form1
                 Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(Ps)
                 Dim results As String = proc.StandardOutput.ReadToEnd()
                 proc.WaitForExit()
+                proc.Dispose()
 
                 System.Threading.Thread.Sleep(10000)
                 Try
@@ -252,6 +254,7 @@ Public Class Form1
                 Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(Ps)
                 Dim results As String = proc.StandardOutput.ReadToEnd()
                 proc.WaitForExit()
+                proc.Dispose()
 
                 System.Threading.Thread.Sleep(10000)
                 Try
