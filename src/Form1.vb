@@ -62,7 +62,7 @@ Public Class Form1
         Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(Ps)
         ' Output is read to the end before waiting, so a full pipe cannot stall netsh while this
         ' thread waits for it to exit.
-        Dim results As String = proc.StandardOutput.ReadToEnd()
+        proc.StandardOutput.ReadToEnd()
         proc.WaitForExit()
         proc.Dispose()
 
@@ -216,7 +216,7 @@ Public Class Form1
                 Ps.Arguments = "interface ip set address """ & Cmb_Interfacename.Text.Replace("""", "") & """ static " & Txt_IPAddress.Text & " " & _
                     Txt_Subnet.Text & " " & Gw & " 1"
                 Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(Ps)
-                Dim results As String = proc.StandardOutput.ReadToEnd()
+                proc.StandardOutput.ReadToEnd()
                 proc.WaitForExit()
                 proc.Dispose()
 
@@ -252,7 +252,7 @@ Public Class Form1
                 Ps.Arguments = "interface ip set address """ & Cmb_Interfacename.Text.Replace("""", "") & """ static " & Txt_IPAddress.Text & " " & _
                     Txt_Subnet.Text & " " & Gw & " 1"
                 Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(Ps)
-                Dim results As String = proc.StandardOutput.ReadToEnd()
+                proc.StandardOutput.ReadToEnd()
                 proc.WaitForExit()
                 proc.Dispose()
 
