@@ -36,7 +36,7 @@ Partial Class Form1
         Me.Cmb_Interfacename = New System.Windows.Forms.ComboBox()
         Me.Txt_Subnet = New System.Windows.Forms.TextBox()
         Me.Txt_IntervalTime = New System.Windows.Forms.TextBox()
-        Me.Txt_PingCheckID = New System.Windows.Forms.TextBox()
+        Me.Txt_PingCheckAddress = New System.Windows.Forms.TextBox()
         Me.Txt_DefaultGateWay = New System.Windows.Forms.TextBox()
         Me.Txt_GateWay = New System.Windows.Forms.TextBox()
         Me.Lb_msg = New System.Windows.Forms.Label()
@@ -160,14 +160,14 @@ Partial Class Form1
         Me.Txt_IntervalTime.TabIndex = 8
         Me.Txt_IntervalTime.Text = My.MySettings.Default.PingCheckIP
         '
-        'Txt_PingCheckID
+        'Txt_PingCheckAddress
         '
-        Me.Txt_PingCheckID.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "PingCheckAddress", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.Txt_PingCheckID.Location = New System.Drawing.Point(121, 73)
-        Me.Txt_PingCheckID.Name = "Txt_PingCheckID"
-        Me.Txt_PingCheckID.Size = New System.Drawing.Size(171, 19)
-        Me.Txt_PingCheckID.TabIndex = 6
-        Me.Txt_PingCheckID.Text = My.MySettings.Default.PingCheckAddress
+        Me.Txt_PingCheckAddress.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "PingCheckAddress", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.Txt_PingCheckAddress.Location = New System.Drawing.Point(121, 73)
+        Me.Txt_PingCheckAddress.Name = "Txt_PingCheckAddress"
+        Me.Txt_PingCheckAddress.Size = New System.Drawing.Size(171, 19)
+        Me.Txt_PingCheckAddress.TabIndex = 6
+        Me.Txt_PingCheckAddress.Text = My.MySettings.Default.PingCheckAddress
         '
         'Txt_DefaultGateWay
         '
@@ -227,7 +227,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Txt_IntervalTime)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.Txt_PingCheckID)
+        Me.Controls.Add(Me.Txt_PingCheckAddress)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Txt_DefaultGateWay)
         Me.Controls.Add(Me.Label2)
@@ -244,7 +244,7 @@ Partial Class Form1
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Txt_DefaultGateWay As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents Txt_PingCheckID As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_PingCheckAddress As System.Windows.Forms.TextBox
     Friend WithEvents Txt_IntervalTime As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button

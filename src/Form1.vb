@@ -23,7 +23,7 @@ Public Class Form1
             MessageBox.Show("Default GateWayが未設定です。")
             Exit Sub
         End If
-        If Txt_PingCheckID.Text = "" Then
+        If Txt_PingCheckAddress.Text = "" Then
             MessageBox.Show("Ping Check Addressが未設定です。")
             Exit Sub
         End If
@@ -70,7 +70,7 @@ Public Class Form1
         ' about. The UI thread is blocked meanwhile.
         System.Threading.Thread.Sleep(10000)
         Try
-            If My.Computer.Network.Ping(Txt_PingCheckID.Text, 1000) Then
+            If My.Computer.Network.Ping(Txt_PingCheckAddress.Text, 1000) Then
                 MessageBox.Show("接続成功")
             Else
                 MessageBox.Show("接続失敗")
@@ -153,7 +153,7 @@ Public Class Form1
             MessageBox.Show("Default GateWayが未設定です。")
             Exit Sub
         End If
-        If Txt_PingCheckID.Text = "" Then
+        If Txt_PingCheckAddress.Text = "" Then
             MessageBox.Show("Ping Check Addressが未設定です。")
             Exit Sub
         End If
@@ -222,7 +222,7 @@ Public Class Form1
 
                 System.Threading.Thread.Sleep(10000)
                 Try
-                    If My.Computer.Network.Ping(Txt_PingCheckID.Text, 1000) Then
+                    If My.Computer.Network.Ping(Txt_PingCheckAddress.Text, 1000) Then
                         Txt_DefaultGateWay.Text = Gw
                         Exit For
                     End If
@@ -258,7 +258,7 @@ Public Class Form1
 
                 System.Threading.Thread.Sleep(10000)
                 Try
-                    If My.Computer.Network.Ping(Txt_PingCheckID.Text, 1000) Then
+                    If My.Computer.Network.Ping(Txt_PingCheckAddress.Text, 1000) Then
                         Txt_DefaultGateWay.Text = Gw
                         MsgBox(Gw)
                         Exit For

@@ -4,7 +4,7 @@ Public Class GateWayTests
     Public Sub ChangeGateWaySetsTheFieldsThroughNetshAndSaysWhetherThePingAnswers()
         Using f As Form1 = OpenOnV0()
             f.Txt_DefaultGateWay.Text = ""
-            f.Txt_PingCheckID.Text = "127.0.0.1"
+            f.Txt_PingCheckAddress.Text = "127.0.0.1"
             Assert.Equal({"Default GateWayが未設定です。"}, Click(f.Button2))
             Assert.Empty(NetshCalls())
 
@@ -12,7 +12,7 @@ Public Class GateWayTests
             Assert.Equal({"接続成功"}, Click(f.Button2))
             Assert.Equal({NetshSetOnV0("192.0.2.1")}, NetshCalls())
 
-            f.Txt_PingCheckID.Text = "192.0.2.1"
+            f.Txt_PingCheckAddress.Text = "192.0.2.1"
             Assert.Equal({"接続失敗"}, Click(f.Button2))
             Assert.Equal({NetshSetOnV0("192.0.2.1")}, NetshCalls())
             Assert.True(f.Button1.Visible AndAlso f.Button2.Visible)
@@ -22,7 +22,7 @@ Public Class GateWayTests
     <Fact>
     Public Sub IntervalCheckStartAndStopRunTimer1AndSwapTheButtons()
         Using f As Form1 = OpenOnV0()
-            f.Txt_PingCheckID.Text = "127.0.0.1"
+            f.Txt_PingCheckAddress.Text = "127.0.0.1"
             f.Txt_IntervalTime.Text = "three"
             f.Button1.PerformClick()
             Assert.Equal("3", f.Txt_IntervalTime.Text)
@@ -43,13 +43,13 @@ Public Class GateWayTests
         Using f As Form1 = OpenOnV0()
             f.Txt_GateWay.Text = "none" & vbCrLf & "192.0.2.1" & vbCrLf & "192.0.2.254"
             f.Txt_DefaultGateWay.Text = "192.0.2.9"
-            f.Txt_PingCheckID.Text = "127.0.0.1"
+            f.Txt_PingCheckAddress.Text = "127.0.0.1"
             TickOnce(f)
             Assert.Equal({NetshSetOnV0("192.0.2.1")}, NetshCalls())
             Assert.Equal("192.0.2.1", f.Txt_DefaultGateWay.Text)
 
             f.Txt_DefaultGateWay.Text = "192.0.2.9"
-            f.Txt_PingCheckID.Text = "192.0.2.1"
+            f.Txt_PingCheckAddress.Text = "192.0.2.1"
             TickOnce(f)
             Assert.Equal({NetshSetOnV0("192.0.2.1"), NetshSetOnV0("192.0.2.254")}, NetshCalls())
             Assert.Equal("192.0.2.9", f.Txt_DefaultGateWay.Text)
@@ -61,7 +61,7 @@ Public Class GateWayTests
         Using f As Form1 = OpenOnV0()
             f.Txt_GateWay.Text = "none" & vbLf & "192.0.2.1"
             f.Txt_DefaultGateWay.Text = "192.0.2.9"
-            f.Txt_PingCheckID.Text = "127.0.0.1"
+            f.Txt_PingCheckAddress.Text = "127.0.0.1"
             Assert.Equal({"192.0.2.1"}, Click(f.Button3))
             Assert.Equal({NetshSetOnV0("192.0.2.1")}, NetshCalls())
             Assert.Equal("192.0.2.1", f.Txt_DefaultGateWay.Text)

@@ -8,7 +8,7 @@ Public Class StartTests
                 Sub()
                     user.Stop()
                     opened = Application.OpenForms(0)
-                    DirectCast(opened, Form1).Txt_PingCheckID.Text = "127.0.0.2"
+                    DirectCast(opened, Form1).Txt_PingCheckAddress.Text = "127.0.0.2"
                     opened.Close()
                 End Sub
             user.Start()
